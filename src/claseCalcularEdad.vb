@@ -1,6 +1,8 @@
 Option Strict Off
 Option Explicit On 
 Public Class claseCalcularEdad
+    Public mdatFecIni, mdatFecFin As Date
+    Public mintDias, mintMeses, mintAnos As Integer
 
     Public Sub Calcular_Edad()
         mintDias = Microsoft.VisualBasic.DateAndTime.Day(mdatFecFin) - Microsoft.VisualBasic.DateAndTime.Day(mdatFecIni)
@@ -10,7 +12,7 @@ Public Class claseCalcularEdad
 
         If mintDias < 0 Then
             ' Day 0 of the next month gives the start month's last day, e.g. 31 for January.
-            Dim mintDiasFebr As Integer = Day(DateSerial(Year(mdatFecIni), Month(mdatFecIni) + 1, 0))
+            Dim mintDiasFebr As Integer = Microsoft.VisualBasic.DateAndTime.Day(DateSerial(Year(mdatFecIni), Month(mdatFecIni) + 1, 0))
             mintDias = (mintDiasFebr - Microsoft.VisualBasic.DateAndTime.Day(mdatFecIni)) + Microsoft.VisualBasic.DateAndTime.Day(mdatFecFin)
             mintMeses = mintMeses - 1
         End If
