@@ -345,7 +345,7 @@ Partial Public Class FrmVip_Detalle
         Ejecuta_Proceso()
         grdCdx.DataSource = davCdx
         ' After refiltering, the first row is highlighted if the view is not empty.
-        If grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             grdCdx.Select(0)
         End If
 
@@ -448,7 +448,7 @@ Partial Public Class FrmVip_Detalle
                 ' count the same rows.
                 davCdx = dasCdx.Tables("tblGrid").DefaultView
                 grdCdx.DataSource = davCdx
-                If grdCdx.CurrentRowIndex <> -1 Then
+                If davCdx.Count <> 0 Then
                     grdCdx.Select(0)
                 End If
             End If

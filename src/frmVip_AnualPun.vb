@@ -329,7 +329,7 @@ Public Class frmVip_AnualPun
 
     ''' <summary>
     ''' Refilters, recalculates the totals and rebinds the grid. Select(0) highlights the first row
-    ''' only when the grid has a current row.
+    ''' only when the view has rows.
     ''' </summary>
     Private Sub Procesa_grid()
         'Optimizacion para empezar a usar vistas.
@@ -340,7 +340,7 @@ Public Class frmVip_AnualPun
         'Produce datos
         Me.grdCdx.DataSource = davCdx
         'Le da estilo al grid
-        If Me.grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             Me.grdCdx.Select(0)
         End If
     End Sub
@@ -407,7 +407,7 @@ Public Class frmVip_AnualPun
                 'Produce datos
                 Me.grdCdx.DataSource = davCdx
                 'Le da estilo al grid
-                If Me.grdCdx.CurrentRowIndex <> -1 Then
+                If davCdx.Count <> 0 Then
                     Me.grdCdx.Select(0)
                 End If
             End If

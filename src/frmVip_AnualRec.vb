@@ -329,7 +329,7 @@ Public Class frmVip_AnualRec
 
         grdCdx.DataSource = davCdx
 
-        If grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             grdCdx.Select(0)
         End If
 
@@ -390,7 +390,7 @@ Public Class frmVip_AnualRec
 
                 grdCdx.DataSource = davCdx
 
-                If grdCdx.CurrentRowIndex <> -1 Then
+                If davCdx.Count <> 0 Then
                     grdCdx.Select(0)
                 End If
 

@@ -133,7 +133,7 @@ Public Class frmVip_ConsultaGrupos
 
                 grdGrupo.DataSource = davGrupo
 
-                If grdGrupo.CurrentRowIndex <> -1 Then
+                If davGrupo.Count <> 0 Then
                     grdGrupo.Select(0)
                 End If
             End If

@@ -132,7 +132,7 @@ Partial Public Class frmVip_ConsultaLocs
 
                 'Asigna vista al grid
                 grdLoc.DataSource = davLoc
-                If Me.grdLoc.CurrentRowIndex <> -1 Then
+                If davLoc.Count <> 0 Then
                     Me.grdLoc.Select(0)
                 End If
             End If
