@@ -343,6 +343,8 @@ Partial Public Class FrmVip_Detalle
     Private Sub Procesa_grid()
 
         Ejecuta_Proceso()
+        ' Mono's grid rebuilds its rows only when bound anew, so it is unbound first.
+        grdCdx.DataSource = Nothing
         grdCdx.DataSource = davCdx
         ' After refiltering, the first row is highlighted if the view is not empty.
         If davCdx.Count <> 0 Then

@@ -338,6 +338,8 @@ Public Class frmVip_AnualPun
         Ejecuta_Proceso()
 
         'Produce datos
+        ' Mono's grid rebuilds its rows only when bound anew, so it is unbound first.
+        Me.grdCdx.DataSource = Nothing
         Me.grdCdx.DataSource = davCdx
         'Le da estilo al grid
         If davCdx.Count <> 0 Then

@@ -327,6 +327,8 @@ Public Class frmVip_AnualRec
 
         Ejecuta_Proceso()
 
+        ' Mono's grid rebuilds its rows only when bound anew, so it is unbound first.
+        grdCdx.DataSource = Nothing
         grdCdx.DataSource = davCdx
 
         If davCdx.Count <> 0 Then
