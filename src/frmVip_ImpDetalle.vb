@@ -17,6 +17,11 @@ Public Class frmVip_ImpDetalle
     ' El texto de cada página tal como se dibuja.
     Friend strPaginas As New List(Of String)
 
+    Public Sub New()
+        MyBase.New()
+        ClientSize = New Size(900, 700)
+    End Sub
+
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
         If Visible Then
             Prepara_reporte()

@@ -349,7 +349,8 @@ Public Class TdsSesion
         End While
         Dim tipos(columnas - 1) As Char
         For i As Integer = 0 To columnas - 1
-            tipos(i) = TipoColumna(declarados(i), filas.Select(Function(f) f(i)).Where(Function(v) v IsNot Nothing))
+            Dim columna As Integer = i
+            tipos(i) = TipoColumna(declarados(i), filas.Select(Function(f) f(columna)).Where(Function(v) v IsNot Nothing).ToList())
         Next
         resp.Es.Write(CByte(&H81))
         resp.Es.Write(CUShort(columnas))
