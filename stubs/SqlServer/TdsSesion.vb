@@ -187,7 +187,7 @@ Public Class TdsSesion
         p += 1
         Select Case tipo
             Case &H30, &H32, &H34, &H38, &H7F, &H3B, &H3E, &H3D  ' fixed length
-                Dim n As Integer = Select1(tipo)
+                Dim n As Integer = LargoFijo(tipo)
                 Return Numero(tipo, d, p, n)
             Case &H26, &H68, &H6D, &H6F  ' INTN, BITN, FLTN, DATETIMN
                 p += 1
@@ -236,7 +236,7 @@ Public Class TdsSesion
         End Select
     End Function
 
-    Private Shared Function Select1(tipo As Byte) As Integer
+    Private Shared Function LargoFijo(tipo As Byte) As Integer
         Select Case tipo
             Case &H30, &H32 : Return 1
             Case &H34 : Return 2
