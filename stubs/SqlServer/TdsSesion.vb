@@ -27,8 +27,8 @@ Public Class TdsSesion
         Try
             cnn.Open()
             ' T-SQL's DAY() and MONTH(), which SQLite lacks.
-            cnn.CreateFunction(Of String, Object)("DAY", Function(f) If(LeeFecha(f) Is Nothing, Nothing, CObj(LeeFecha(f).Value.Day)))
-            cnn.CreateFunction(Of String, Object)("MONTH", Function(f) If(LeeFecha(f) Is Nothing, Nothing, CObj(LeeFecha(f).Value.Month)))
+            cnn.CreateFunction(Of String, Object)("DAY", Function(f) CObj(LeeFecha(f)?.Day))
+            cnn.CreateFunction(Of String, Object)("MONTH", Function(f) CObj(LeeFecha(f)?.Month))
             Do
                 Dim tipo As Byte
                 Dim datos As Byte() = LeeMensaje(tipo)
