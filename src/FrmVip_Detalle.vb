@@ -137,16 +137,16 @@ Partial Public Class FrmVip_Detalle
 
     Private Sub grdCdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCdx.Click
 
-        ' CurrentRowIndex is -1 when the grid has no rows. Otherwise the whole current row is
+        ' Nothing is highlighted when the view has no rows. Otherwise the whole current row is
         ' highlighted.
-        If grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             grdCdx.Select(grdCdx.CurrentRowIndex)
         End If
 
     End Sub
     Private Sub grdCdx_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCdx.DoubleClick
 
-        If grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             grdCdx.Select(grdCdx.CurrentRowIndex)
         End If
 
@@ -449,6 +449,8 @@ Partial Public Class FrmVip_Detalle
                 ' RowFilter on davCdx and Compute on datCdx with the same strFiltro therefore
                 ' count the same rows.
                 davCdx = dasCdx.Tables("tblGrid").DefaultView
+                ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
+                davCdx.AllowNew = False
                 grdCdx.DataSource = davCdx
                 If davCdx.Count <> 0 Then
                     grdCdx.Select(0)

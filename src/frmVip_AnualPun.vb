@@ -167,14 +167,14 @@ Public Class frmVip_AnualPun
     ''' </summary>
     Private Sub grdCdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCdx.Click
         'Le da estilo al grid
-        If Me.grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             Me.grdCdx.Select(Me.grdCdx.CurrentRowIndex)
         End If
     End Sub
 
     Private Sub grdCdx_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCdx.DoubleClick
         'Le da estilo al grid
-        If Me.grdCdx.CurrentRowIndex <> -1 Then
+        If davCdx.Count <> 0 Then
             Me.grdCdx.Select(Me.grdCdx.CurrentRowIndex)
         End If
     End Sub
@@ -405,6 +405,8 @@ Public Class frmVip_AnualPun
                 ' datCdx act on the same rows. The grid's column styles match on the table name
                 ' "tblGrid" used in Fill, so that name must not change.
                 davCdx = dasCdx.Tables("tblGrid").DefaultView
+                ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
+                davCdx.AllowNew = False
 
                 'Produce datos
                 Me.grdCdx.DataSource = davCdx

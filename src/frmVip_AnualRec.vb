@@ -158,16 +158,16 @@ Public Class frmVip_AnualRec
     End Sub
 
     Private Sub grdCdx_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCdx.Click
-        'valida si no es renglón utilizado para agrega
-        If grdCdx.CurrentRowIndex <> -1 Then
+        'valida que la vista tenga renglones
+        If davCdx.Count <> 0 Then
             grdCdx.Select(grdCdx.CurrentRowIndex)
         End If
     End Sub
 
     Private Sub grdCdx_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCdx.DoubleClick
 
-        'valida si no es renglón utilizado para agrega
-        If grdCdx.CurrentRowIndex <> -1 Then
+        'valida que la vista tenga renglones
+        If davCdx.Count <> 0 Then
             grdCdx.Select(grdCdx.CurrentRowIndex)
         End If
 
@@ -389,6 +389,8 @@ Public Class frmVip_AnualRec
                 ' The grid binds to the table's DefaultView. Row filters set on davCdx therefore
                 ' act on that shared view.
                 davCdx = dasCdx.Tables("tblGrid").DefaultView
+                ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
+                davCdx.AllowNew = False
 
                 grdCdx.DataSource = davCdx
 

@@ -54,13 +54,13 @@ Public MustInherit Class frmVip_ConsultaCatalogo
     End Sub
 
     Private Sub grdCatalogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grdCatalogo.Click
-        If grdCatalogo.CurrentRowIndex <> -1 Then
+        If davCatalogo.Count <> 0 Then
             grdCatalogo.Select(grdCatalogo.CurrentRowIndex)
         End If
     End Sub
 
     Private Sub grdCatalogo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdCatalogo.DoubleClick
-        If grdCatalogo.CurrentRowIndex <> -1 Then
+        If davCatalogo.Count <> 0 Then
             Asigna_campos()
             Close()
         End If
@@ -79,6 +79,8 @@ Public MustInherit Class frmVip_ConsultaCatalogo
             ' El nombre de la tabla es el MappingName de DataGridTableStyle1.
             dapCatalogo.Fill(dasCatalogo, "grdConsulta")
             davCatalogo = dasCatalogo.Tables("grdConsulta").DefaultView
+            ' El grid no agrega renglones; al tomar el foco, el de Mono editaría el renglón nuevo de una vista vacía.
+            davCatalogo.AllowNew = False
             grdCatalogo.DataSource = davCatalogo
             If davCatalogo.Count <> 0 Then
                 grdCatalogo.Select(0)

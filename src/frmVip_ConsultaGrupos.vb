@@ -78,13 +78,13 @@ Public Class frmVip_ConsultaGrupos
     End Sub
 
     Private Sub grdGrupo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grdGrupo.Click
-        If grdGrupo.CurrentRowIndex <> -1 Then
+        If davGrupo.Count <> 0 Then
             grdGrupo.Select(grdGrupo.CurrentRowIndex)
         End If
     End Sub
 
     Private Sub grdGrupo_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdGrupo.DoubleClick
-        If grdGrupo.CurrentRowIndex <> -1 Then
+        If davGrupo.Count <> 0 Then
             Asigna_campos()
             Close()
         End If
@@ -130,6 +130,8 @@ Public Class frmVip_ConsultaGrupos
             If Not dasGrupo Is Nothing Then
                 davGrupo = New DataView
                 davGrupo = dasGrupo.Tables("grdGrupo").DefaultView
+                ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
+                davGrupo.AllowNew = False
 
                 grdGrupo.DataSource = davGrupo
 

@@ -68,13 +68,13 @@ Partial Public Class frmVip_ConsultaLocs
     End Sub
 
     Private Sub grdLoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdLoc.Click
-        If Me.grdLoc.CurrentRowIndex <> -1 Then
+        If davLoc.Count <> 0 Then
             Me.grdLoc.Select(Me.grdLoc.CurrentRowIndex)
         End If
     End Sub
 
     Private Sub grdLoc_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdLoc.DoubleClick
-        If Me.grdLoc.CurrentRowIndex <> -1 Then
+        If davLoc.Count <> 0 Then
             Call Asigna_campos()
             Me.Close()
         Else
@@ -129,6 +129,8 @@ Partial Public Class frmVip_ConsultaLocs
                 'Crea la vista e identifica tabla
                 davLoc = New DataView
                 davLoc = dasLoc.Tables("grdLoc").DefaultView
+                ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
+                davLoc.AllowNew = False
 
                 'Asigna vista al grid
                 grdLoc.DataSource = davLoc

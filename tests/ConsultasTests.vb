@@ -42,6 +42,26 @@ Public Class ConsultasTests
     End Sub
 
     <Fact>
+    Public Sub Una_consulta_sin_renglones_deja_la_clave_vacia()
+        CargaMovimientos()
+        Ejecuta("DELETE FROM VipGrupo; DELETE FROM VipEstado; DELETE FROM VipLoc")
+        Using frm As New FrmVip_Detalle
+            frm.Show()
+            For Each opcion In {(frm.cmnConGpo, "frmVip_ConsultaGrupos"), (frm.cmnConEdo, "frmVip_ConsultaEstados"), (frm.mnuConLoc, "frmVip_ConsultaLocs")}
+                ' Double-click, then Insertar (button 2, past a separator), then close.
+                AlAbrir(Of Form)(Sub(consulta)
+                                     Toca(Rejilla(consulta))
+                                     Dim tba As ToolBar = consulta.Controls.OfType(Of ToolBar)().Single()
+                                     Pulsa(tba, tba.Buttons(2))
+                                     consulta.Close()
+                                 End Sub, opcion.Item2)
+                opcion.Item1.PerformClick()
+            Next
+            Assert.Equal({"", "", ""}, {frm.ctxtClaveGrupo.Text, frm.ctxtClaveEstado.Text, frm.txtLoc.Text})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub En_alta_de_ciudades_consulta_ciudades_y_da_de_alta_estados()
         CargaMovimientos()
         Using frm As New frmVip_AltaCiudades

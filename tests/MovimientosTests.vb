@@ -32,6 +32,25 @@ Public Class MovimientosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Un_clic_en_el_grid_vacio_no_hace_nada()
+        CargaMovimientos()
+        Using frm As New FrmVip_Detalle
+            frm.Show()
+            frm.txtClaveVip.Text = "X999"
+            Toca(frm.grdCdx)
+            Assert.True(frm.Visible)
+            Assert.Equal("0: 0 0.00 0 0.00 0 0.0%", Totales(frm))
+        End Using
+        Using frm As New frmVip_AnualPun
+            frm.Show()
+            frm.txtClaveVip.Text = "X999"
+            Toca(frm.grdCdx)
+            Assert.True(frm.Visible)
+            Assert.Equal("0: 0 0 0 0 0 0 0", Meses(CType(frm.grdCdx.DataSource, DataView), frm.lbl01, frm.lbl02, frm.lbl03, frm.lbl04, frm.lbl05, frm.lbl06, frm.lblAnual))
+        End Using
+    End Sub
+
     ' The month labels, the annual label and the rows, then the members' month columns.
     Private Shared Function Meses(tabla As DataView, ParamArray etiquetas As Label()) As String
         Return tabla.Count & ": " & String.Join(" ", etiquetas.Select(Function(l) l.Text))

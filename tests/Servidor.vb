@@ -74,6 +74,13 @@ Public Module Ayuda
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
+    ' The grid takes the focus, then is clicked and double-clicked, as under the user's mouse.
+    Public Sub Toca(grid As DataGrid)
+        grid.Focus()
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+        DobleClic(grid)
+    End Sub
+
     ' Runs accion on the first visible form that fits once one opens, as when a dialog waits
     ' for the user.
     Public Sub AlAbrir(Of T As Form)(accion As Action(Of T), Optional tipo As String = Nothing)
