@@ -10,7 +10,7 @@ Public Class frmVip_ImpDetalle
     Inherits PrintPreviewDialog
 
     Private WithEvents docReporte As New PrintDocument
-    Private fntReporte As New Font("Courier New", 7)
+    Friend fntReporte As New Font("Courier New", 7)
     Private strEncabezado As New List(Of String)
     Private strRenglones As New List(Of String)
     Private intRenglon As Integer
@@ -60,8 +60,10 @@ Public Class frmVip_ImpDetalle
         Dim strColumnas() As String = Columnas(strTitulo)
         Text = "Sistema Cliente Frecuente - " & strTitulo
         docReporte.DocumentName = strTitulo
-        ' Los reportes anchos salen en horizontal.
-        docReporte.DefaultPageSettings.Landscape = (modRep = 1 Or modRep = 4 Or modRep = 5)
+        ' Los reportes anchos salen con el papel a lo ancho: el papel mismo se gira, porque la vista
+        ' previa de Mono dibuja la hoja con el ancho del papel aunque esté en horizontal.
+        Dim papel As PaperSize = docReporte.DefaultPageSettings.PaperSize
+        If (modRep = 1 Or modRep = 4 Or modRep = 5) And papel.Width < papel.Height Then docReporte.DefaultPageSettings.PaperSize = New PaperSize(papel.PaperName, papel.Height, papel.Width)
         strEncabezado.Clear()
         strEncabezado.Add("Sistema Cliente Frecuente - " & strTitulo)
         If modRep = 1 Or modRep = 4 Or modRep = 5 Then

@@ -2,14 +2,24 @@
 Public Class ReportesTests
     ' Prints the document of the preview that opens and gives back the text of its pages.
     Private Shared Function Paginas() As Func(Of String)
-        Dim texto As String = Nothing
+        Dim reporte = Impreso()
+        Return Function() reporte().texto
+    End Function
+
+    ' Also the size of the first page as the preview draws it, and how far right, from the page's
+    ' left edge, the longest line reaches in the report's font.
+    Private Shared Function Impreso() As Func(Of (texto As String, pagina As Drawing.Size, derecha As Single))
+        Dim reporte As (texto As String, pagina As Drawing.Size, derecha As Single)
         AlAbrir(Of frmVip_ImpDetalle)(Sub(frm)
-                                          frm.Document.PrintController = New Drawing.Printing.PreviewPrintController
+                                          Dim vista As New Drawing.Printing.PreviewPrintController
+                                          AddHandler frm.Document.PrintPage, Sub(s, e) reporte.derecha = Math.Max(reporte.derecha, e.MarginBounds.Left + e.Graphics.MeasureString(frm.strPaginas.Last, frm.fntReporte).Width)
+                                          frm.Document.PrintController = vista
                                           frm.Document.Print()
-                                          texto = String.Join(vbFormFeed, frm.strPaginas)
+                                          reporte.texto = String.Join(vbFormFeed, frm.strPaginas)
+                                          reporte.pagina = vista.GetPreviewPageInfo()(0).PhysicalSize
                                           frm.Close()
                                       End Sub)
-        Return Function() texto
+        Return Function() reporte
     End Function
 
     <Fact>
@@ -19,12 +29,15 @@ Public Class ReportesTests
         Using frm As New FrmVip_Detalle
             frm.Show()
             frm.txtClaveVip.Text = "V003"
-            Dim texto = Paginas()
+            Dim reporte = Impreso()
             Pulsa(frm.tbaPrincipal, frm.Imprimir)
-            Assert.Contains("Carla Ruiz", texto())
-            Assert.Contains("Registros: 2", texto())
-            Assert.DoesNotContain("Ana Pérez", texto())
-            Assert.DoesNotContain("Bruno Díaz", texto())
+            Assert.Contains("Carla Ruiz", reporte().texto)
+            Assert.Contains("Registros: 2", reporte().texto)
+            Assert.DoesNotContain("Ana Pérez", reporte().texto)
+            Assert.DoesNotContain("Bruno Díaz", reporte().texto)
+            ' The wide report's page is drawn wider than tall, and its every column is on it.
+            Assert.True(reporte().pagina.Width > reporte().pagina.Height, reporte().pagina.ToString)
+            Assert.InRange(reporte().derecha, 0, reporte().pagina.Width)
         End Using
         Dim registro As DataRow = Bitacora(desde).Single()
         Assert.Equal("R", registro("VipSeguridad_Tipo"))
