@@ -48,7 +48,7 @@ Public Class ConsultasTests
         Using frm As New FrmVip_Detalle
             frm.Show()
             For Each opcion In {(frm.cmnConGpo, "frmVip_ConsultaGrupos"), (frm.cmnConEdo, "frmVip_ConsultaEstados"), (frm.mnuConLoc, "frmVip_ConsultaLocs")}
-                ' Double-click, then Insertar (button 2, past a separator), then close.
+                ' Focus, click and double-click the empty grid, then Insertar (button 2, past a separator), then close.
                 AlAbrir(Of Form)(Sub(consulta)
                                      Toca(Rejilla(consulta))
                                      Dim tba As ToolBar = consulta.Controls.OfType(Of ToolBar)().Single()
