@@ -1,13 +1,8 @@
 <Collection("BD")>
 Public Class ReportesTests
-    ' Prints the document of the preview that opens and gives back the text of its pages.
-    Private Shared Function Paginas() As Func(Of String)
-        Dim reporte = Impreso()
-        Return Function() reporte().texto
-    End Function
-
-    ' Also the size of the first page as the preview draws it, and how far right, from the page's
-    ' left edge, the longest line reaches in the report's font.
+    ' Prints the document of the preview that opens and gives back the text of its pages, the size
+    ' of the first page as the preview draws it, and how far right, from the page's left edge, the
+    ' longest line reaches in the report's font.
     Private Shared Function Impreso() As Func(Of (texto As String, pagina As Drawing.Size, derecha As Single))
         Dim reporte As (texto As String, pagina As Drawing.Size, derecha As Single)
         AlAbrir(Of frmVip_ImpDetalle)(Sub(frm)
@@ -49,10 +44,10 @@ Public Class ReportesTests
         CargaMovimientos()
         Using frm As New frmVip_ConsultaGrupos
             frm.Show()
-            Dim texto = Paginas()
+            Dim reporte = Impreso()
             Pulsa(frm.tbaPrincipal, frm.Imprimir)
-            Assert.Contains("ORO    Oro", texto())
-            Assert.Contains("PLA    Plata", texto())
+            Assert.Contains("ORO    Oro", reporte().texto)
+            Assert.Contains("PLA    Plata", reporte().texto)
         End Using
     End Sub
 End Class
