@@ -9,7 +9,7 @@ CREATE TABLE VipPrm (
     VipPrm_Iva DECIMAL(18,4) NOT NULL,
     VipPrm_Reservado1 NVARCHAR(20),
     VipPrm_Reservado2 NVARCHAR(20),
-    VipPrm_RWcargo NVARCHAR(5) NOT NULL,
+    VipPrm_RWcargo NVARCHAR(5),
     VipPrm_RWabono NVARCHAR(25) NOT NULL,
     VipPrm_RWpuntos1 DECIMAL(18,4) NOT NULL,
     VipPrm_RWpuntos2 DECIMAL(18,4) NOT NULL,

@@ -124,11 +124,12 @@ Partial Public Class FrmVip_Detalle
                     modNomLoc = lblLoc.Text.Trim
                     frmImpReporte.ShowDialog()
                     ' The activity is recorded only after the print dialog closes. Any exception
-                    ' before that ends the print silently and nothing is logged.
+                    ' before that ends the print with its message and nothing is logged.
                     strTipo = "R"
                     strActividad = "Reporte: Detalle, " + modMensaje
                     Registra_seguridad()
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message.ToString)
                 End Try
 
         End Select
@@ -407,7 +408,7 @@ Partial Public Class FrmVip_Detalle
         Finally
             cmdLoc.Dispose()
             dapLoc.Dispose()
-            darLoc.Close()
+            If Not darLoc Is Nothing Then darLoc.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -553,7 +554,7 @@ Partial Public Class FrmVip_Detalle
             Finally
             End Try
             ' MinDate is set before MaxDate. A new minimum later than the current maximum throws,
-            ' and the outer catch leaves the pickers as they were.
+            ' and the outer catch shows it and leaves the pickers as they were.
             dtpFecha1.MinDate = datFecha1
             dtpFecha1.MaxDate = datFecha2
             dtpFecha2.MinDate = datFecha1
@@ -562,8 +563,9 @@ Partial Public Class FrmVip_Detalle
             dtpFecha1.Text = datFecha1.ToShortDateString
             dtpFecha2.Text = datFecha2.ToShortDateString
         Catch ex As Exception
+            MessageBox.Show(ex.Message.ToString)
         Finally
-            cmdVip.Dispose()
+            If Not cmdVip Is Nothing Then cmdVip.Dispose()
             cnnBDVipFec.Close()
             cnnBDVipFec.Dispose()
         End Try
@@ -760,11 +762,11 @@ Partial Public Class FrmVip_Detalle
         strFilRangoFechas = "(aFecha >= " & PreparaStr(CType(dtpFecha1.Value.ToShortDateString, String)) & " AND aFecha <= " & PreparaStr(CType(dtpFecha2.Value.ToShortDateString, String)) & ")"
         ' The trailing * makes this a prefix match: key "A" matches "A" and "AB1". Location uses
         ' exact equality instead.
-        strFilGrupo = "(aGpo LIKE " & PreparaStr(ctxtClaveGrupo.Text & "*") & ")"
-        strFilCiudad = "(aCci LIKE " & PreparaStr(ctxtClaveCiudad.Text & "*") & ")"
-        strFilEstado = "(aCed LIKE " & PreparaStr(ctxtClaveEstado.Text & "*") & ")"
+        strFilGrupo = "(aGpo LIKE " & PreparaStr(Sin_comodines(ctxtClaveGrupo.Text) & "*") & ")"
+        strFilCiudad = "(aCci LIKE " & PreparaStr(Sin_comodines(ctxtClaveCiudad.Text) & "*") & ")"
+        strFilEstado = "(aCed LIKE " & PreparaStr(Sin_comodines(ctxtClaveEstado.Text) & "*") & ")"
         strFilLoc = "(aLcc = " & PreparaStr(txtLoc.Text) & ")"
-        strFilNom = "(aNom LIKE " & PreparaStr(txtNombre.Text & "*") & ")"
+        strFilNom = "(aNom LIKE " & PreparaStr(Sin_comodines(txtNombre.Text) & "*") & ")"
 
     End Sub
     Private Sub Leer_Grupo()
@@ -781,9 +783,11 @@ Partial Public Class FrmVip_Detalle
                 If darGrupos.Read Then
                     Try
                         ' If the group name can't be read, the key is cleared as well. That raises
-                        ' ctxtClaveGrupo_TextChanged again with an empty key.
+                        ' ctxtClaveGrupo_TextChanged again with an empty key, which opens the
+                        ' connection anew, so it is closed first.
                         lblGrupo.Text = darGrupos.GetString(1).Trim
                     Catch ex As Exception
+                        cnnBDVip.Close()
                         ctxtClaveGrupo.Text = ""
                         lblGrupo.Text = ""
                     End Try
@@ -794,7 +798,7 @@ Partial Public Class FrmVip_Detalle
         Finally
             cmdGrupos.Dispose()
             dapGrupos.Dispose()
-            darGrupos.Close()
+            If Not darGrupos Is Nothing Then darGrupos.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -825,7 +829,7 @@ Partial Public Class FrmVip_Detalle
         Finally
             cmdCiudades.Dispose()
             dapCiudades.Dispose()
-            darCiudades.Close()
+            If Not darCiudades Is Nothing Then darCiudades.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -855,7 +859,7 @@ Partial Public Class FrmVip_Detalle
         Finally
             cmdEstados.Dispose()
             dapEstados.Dispose()
-            darEstados.Close()
+            If Not darEstados Is Nothing Then darEstados.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -885,7 +889,7 @@ Partial Public Class FrmVip_Detalle
         Finally
             cmdClientes.Dispose()
             dapClientes.Dispose()
-            darClientes.Close()
+            If Not darClientes Is Nothing Then darClientes.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try

@@ -125,7 +125,8 @@ Public Class frmVip_AltaCiudades
     End Sub
 
     Private Sub txtClaveCiudad_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtClaveCiudad.KeyDown
-        If e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
+        ' An empty key is refused here, so the key field stays open for typing.
+        If (e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter) AndAlso Valida_ClaveCiudad() Then
             Proceso_claveCiudad()
             txtClaveCiudad.Enabled = False
             cstrCiudad.Focus()
@@ -134,7 +135,8 @@ Public Class frmVip_AltaCiudades
 
     Private Sub cstrClaveEstado_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cstrClaveEstado.TextChanged
         ' State keys are looked up automatically at exactly three characters. Longer keys, allowed
-        ' by MaxLength 40, need Enter or Down.
+        ' by MaxLength 40, need Enter or Down. Until then the key counts as not found.
+        bolExisteEstado = False
         If Len(cstrClaveEstado.Text) = 3 Then
             Proceso_claveEstado()
         End If
@@ -348,7 +350,7 @@ Public Class frmVip_AltaCiudades
         Finally
             cmdCiudades.Dispose()
             dapCiudades.Dispose()
-            darCiudades.Close()
+            If Not darCiudades Is Nothing Then darCiudades.Close()
             cnnBDVIP.Close()
             cnnBDVIP.Dispose()
         End Try
@@ -358,6 +360,7 @@ Public Class frmVip_AltaCiudades
         ' Lee el archivo de Estados según la clave. 
         Try
             bolExisteEstado = False
+            lblEstado.Text = ""
             cnnBDVIPestado.ConnectionString = modstrcnnBDVIP
             cnnBDVIPestado.Open()
             strCiudades = "SELECT * FROM VipEstado WHERE VipEstado_ClaveEstado = " & PreparaStr(cstrClaveEstado.Text)
@@ -379,7 +382,7 @@ Public Class frmVip_AltaCiudades
         Finally
             cmdCiudades.Dispose()
             dapCiudades.Dispose()
-            darCiudades.Close()
+            If Not darCiudades Is Nothing Then darCiudades.Close()
             cnnBDVIPestado.Close()
             cnnBDVIPestado.Dispose()
         End Try
@@ -393,7 +396,8 @@ Public Class frmVip_AltaCiudades
             cmdDatos = New SqlClient.SqlCommand(strDatos, cnnBDVIP)
             cmdDatos.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            ' The caller shows the error, and writes no log entry for a change that failed.
+            Throw
         Finally
             cmdDatos.Dispose()
             cnnBDVIP.Close()
@@ -452,6 +456,10 @@ Public Class frmVip_AltaCiudades
             Beep()
             Me.ErrorProv.SetError(cstrClaveEstado, MsgErr(0))
             Return False
+        ElseIf bolExisteEstado = False Then
+            Beep()
+            Me.ErrorProv.SetError(cstrClaveEstado, MsgErr(8))
+            Return False
         Else
             Me.ErrorProv.SetError(cstrClaveEstado, "")
         End If
@@ -504,6 +512,7 @@ Public Class frmVip_AltaCiudades
         MsgErr(5) = "Opción inválida"
         MsgErr(6) = "No existe la clave de ciudad"
         MsgErr(7) = "No existe la tabla de iva"
+        MsgErr(8) = "No existe la clave de estado"
     End Sub
 
     Private Sub Exhibe_mensaje()
@@ -537,7 +546,7 @@ Public Class frmVip_AltaCiudades
         Finally
             cmdTrans.Dispose()
             dapTrans.Dispose()
-            darTrans.Close()
+            If Not darTrans Is Nothing Then darTrans.Close()
             cnnBDVIPTrans.Close()
             cnnBDVIPTrans.Dispose()
         End Try

@@ -151,13 +151,13 @@ Public Class frmVip_AnualPun
 
                     frmImpReporte.ShowDialog()
 
-                    ' The activity is recorded only after the dialog closes. Any exception in this
-                    ' block is swallowed, so a failure before this point records nothing and shows
-                    ' no message.
+                    ' The activity is recorded only after the dialog closes. A failure before this
+                    ' point records nothing and shows its message.
                     strTipo = "R"
                     strActividad = "Reporte: Anual Puntos Utilizados, " & modMensaje
                     Registra_seguridad()
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message.ToString)
                 End Try
         End Select
     End Sub
@@ -540,8 +540,9 @@ Public Class frmVip_AnualPun
             dtpFecha1.Text = datFecha1.ToShortDateString
             dtpFecha2.Text = datFecha2.ToShortDateString
         Catch exc As Exception
+            MessageBox.Show(exc.Message.ToString)
         Finally
-            cmdVip.Dispose()
+            If Not cmdVip Is Nothing Then cmdVip.Dispose()
             cnnBDVipFec.Close()
             cnnBDVipFec.Dispose()
         End Try
@@ -827,10 +828,10 @@ Public Class frmVip_AnualPun
         strFilRangoFechas = "(aFea >= " & PreparaStr(dtpFecha1.Value.ToShortDateString) & " AND aFea <= " & PreparaStr(dtpFecha2.Value.ToShortDateString) & ")"
 
         ' The trailing * makes these prefix matches: key AB matches every value starting with AB.
-        strFilGrupo = "(aGpo LIKE " & PreparaStr(ctxtClaveGrupo.Text & "*") & ")"
-        strFilCiudad = "(aCci LIKE " & PreparaStr(ctxtClaveCiudad.Text & "*") & ")"
-        strFilEstado = "(aCed LIKE " & PreparaStr(ctxtClaveEstado.Text & "*") & ")"
-        strFilNom = "(aNom LIKE " & PreparaStr(txtNombre.Text & "*") & ")"
+        strFilGrupo = "(aGpo LIKE " & PreparaStr(Sin_comodines(ctxtClaveGrupo.Text) & "*") & ")"
+        strFilCiudad = "(aCci LIKE " & PreparaStr(Sin_comodines(ctxtClaveCiudad.Text) & "*") & ")"
+        strFilEstado = "(aCed LIKE " & PreparaStr(Sin_comodines(ctxtClaveEstado.Text) & "*") & ")"
+        strFilNom = "(aNom LIKE " & PreparaStr(Sin_comodines(txtNombre.Text) & "*") & ")"
     End Sub
 
     ''' <summary>
@@ -871,7 +872,7 @@ Public Class frmVip_AnualPun
             'Mata imagenes
             cmdGrupos.Dispose()
             dapGrupos.Dispose()
-            darGrupos.Close()
+            If Not darGrupos Is Nothing Then darGrupos.Close()
 
             'Cierra y mata la conexion
             cnnBDVip.Close()
@@ -915,7 +916,7 @@ Public Class frmVip_AnualPun
             'Mata imagenes
             cmdCiudades.Dispose()
             dapCiudades.Dispose()
-            darCiudades.Close()
+            If Not darCiudades Is Nothing Then darCiudades.Close()
 
             'Cierra y mata la conexion
             cnnBDVip.Close()
@@ -958,7 +959,7 @@ Public Class frmVip_AnualPun
             'Mata imagenes
             cmdEstados.Dispose()
             dapEstados.Dispose()
-            darEstados.Close()
+            If Not darEstados Is Nothing Then darEstados.Close()
 
             'Cierra y mata la conexion
             cnnBDVip.Close()
@@ -1002,7 +1003,7 @@ Public Class frmVip_AnualPun
             'Mata imagenes
             cmdClientes.Dispose()
             dapClientes.Dispose()
-            darClientes.Close()
+            If Not darClientes Is Nothing Then darClientes.Close()
 
             'Cierra y mata la conexion
             cnnBDVip.Close()

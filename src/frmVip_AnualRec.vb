@@ -146,12 +146,13 @@ Public Class frmVip_AnualRec
                     frmImpReporte.ShowDialog()
 
                     ' The activity is logged only after the dialog returns. If anything throws,
-                    ' the empty Catch skips the log entry without telling the user.
+                    ' the Catch shows it and skips the log entry.
                     strTipo = "R"
                     strActividad = "Reporte: Anual Recompensas, " + modMensaje
                     Registra_seguridad()
 
                 Catch ex As Exception
+                    MessageBox.Show(ex.Message.ToString)
                 End Try
         End Select
 
@@ -499,9 +500,9 @@ Public Class frmVip_AnualRec
             dtpFecha2.Text = datFecha2.ToShortDateString
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message.ToString)
         Finally
-            cmdVip.Dispose()
+            If Not cmdVip Is Nothing Then cmdVip.Dispose()
             cnnBDVipFec.Close()
             cnnBDVipFec.Dispose()
         End Try
@@ -801,13 +802,13 @@ Public Class frmVip_AnualRec
 
         ' The trailing "*" makes this a prefix match in the DataView. For example, a group key of
         ' 01 matches aGpo values that begin with 01. City, state and name work the same way.
-        strFilGrupo = "(aGpo LIKE " + PreparaStr(ctxtClaveGrupo.Text + "*") + ")"
+        strFilGrupo = "(aGpo LIKE " + PreparaStr(Sin_comodines(ctxtClaveGrupo.Text) + "*") + ")"
 
-        strFilCiudad = "(aCci LIKE " + PreparaStr(ctxtClaveCiudad.Text + "*") + ")"
+        strFilCiudad = "(aCci LIKE " + PreparaStr(Sin_comodines(ctxtClaveCiudad.Text) + "*") + ")"
 
-        strFilEstado = "(aCed LIKE " + PreparaStr(ctxtClaveEstado.Text + "*") + ")"
+        strFilEstado = "(aCed LIKE " + PreparaStr(Sin_comodines(ctxtClaveEstado.Text) + "*") + ")"
 
-        strFilNom = "(aNom LIKE " + PreparaStr(txtNombre.Text + "*") + ")"
+        strFilNom = "(aNom LIKE " + PreparaStr(Sin_comodines(txtNombre.Text) + "*") + ")"
     End Sub
 
     ''' <summary>
@@ -848,7 +849,7 @@ Public Class frmVip_AnualRec
         Finally
             cmdGrupos.Dispose()
             dapGrupos.Dispose()
-            darGrupos.Close()
+            If Not darGrupos Is Nothing Then darGrupos.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -887,7 +888,7 @@ Public Class frmVip_AnualRec
         Finally
             cmdCiudades.Dispose()
             dapCiudades.Dispose()
-            darCiudades.Close()
+            If Not darCiudades Is Nothing Then darCiudades.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -926,7 +927,7 @@ Public Class frmVip_AnualRec
         Finally
             cmdEstados.Dispose()
             dapEstados.Dispose()
-            darEstados.Close()
+            If Not darEstados Is Nothing Then darEstados.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try
@@ -963,7 +964,7 @@ Public Class frmVip_AnualRec
         Finally
             cmdClientes.Dispose()
             dapClientes.Dispose()
-            darClientes.Close()
+            If Not darClientes Is Nothing Then darClientes.Close()
             cnnBDVip.Close()
             cnnBDVip.Dispose()
         End Try

@@ -71,6 +71,7 @@ Public Class frmVip_ConsultaGrupos
                     Registra_seguridad()
 
                 Catch exc As Exception
+                    MessageBox.Show(exc.Message.ToString)
                 Finally
 
                 End Try

@@ -62,6 +62,7 @@ Partial Public Class frmVip_ConsultaLocs
                     Call Registra_seguridad()
 
                 Catch exc As Exception
+                    MessageBox.Show(exc.Message.ToString)
                 End Try
 
         End Select

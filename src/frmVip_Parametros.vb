@@ -51,13 +51,13 @@ Public Class frmVip_Parametros
             Case 2
                 Try
                     Grabar_parametros()
-                    ' Grabar_parametros catches its own database errors, so the log entry is
-                    ' written whenever it returns.
+                    ' Grabar_parametros passes its errors up, so the log entry is written only
+                    ' when it saved.
                     strTipo = "M"
                     strActividad = "Modificación: Parámetros"
                     Registra_seguridad()
                 Catch ex As Exception
-
+                    MessageBox.Show(ex.Message.ToString, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
         End Select
     End Sub
@@ -81,12 +81,13 @@ Public Class frmVip_Parametros
                         strVecRep = darVip.GetString(1)
                         strVecPrm = darVip.GetString(2)
                         decIva = darVip.GetDecimal(3)
-                        strPlu(0) = darVip.GetString(6)
-                        strVecPlu = darVip.GetString(7)
+                        ' A blank PLU is stored as NULL, which reads as empty. The vector is padded
+                        ' to its five slots, so each slot can be written again.
+                        strPlu(0) = darVip(6).ToString
+                        strVecPlu = darVip(7).ToString.PadRight(5 * intMax)
                         For intI = 1 To 5
                             ' Slot i covers characters 5*(i-1)+1 to 5*i; for example, slot 3 is
-                            ' characters 11 to 15. If the stored string is shorter, Mid returns
-                            ' less or an empty string for the later slots.
+                            ' characters 11 to 15.
                             strPlu(intI) = Mid(strVecPlu, 5 * (intI - 1) + 1, 5)
                         Next
                         decPuntos(1) = darVip.GetDecimal(8)
@@ -137,7 +138,8 @@ Public Class frmVip_Parametros
             cmdDatos = New SqlCommand(strDatos, cnnBDVip)
             cmdDatos.ExecuteNonQuery()
         Catch ex As Exception
-            MessageBox.Show("Error al actualizar datos:" & Err.Number & " " & Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' Grabar_parametros passes the error up to the button, which shows it.
+            Throw
         Finally
             cmdDatos.Dispose()
             cnnBDVip.Close()
@@ -147,7 +149,7 @@ Public Class frmVip_Parametros
 
     Private Sub Grabar_parametros()
         ' This conversion runs before the Try, so a rate that is not numeric goes up to
-        ' tbaPrincipal_ButtonClick, and the save and the log entry are both skipped.
+        ' tbaPrincipal_ButtonClick, which shows it, and the save and the log entry are both skipped.
         decIva = ctxtIva.Text
         Carga_strVecPrm()
         Carga_strVecPlu()
@@ -157,7 +159,7 @@ Public Class frmVip_Parametros
                     " ,VipPrm_VecPrm = " & PreparaStr(strVecPrm) & _
                     " ,VipPrm_Iva = " & CDec(ctxtIva.Text) & _
                     " ,VipPrm_RWcargo = " & PreparaStr(ctrlPlu(0).Text) & _
-                    " ,VipPrm_RWabono = " & PreparaStr(strVecPlu) & _
+                    " ,VipPrm_RWabono = '" & Replace(strVecPlu, "'", "''") & "'" & _
                     " ,VipPrm_RWpuntos1 = " & CDec(ctrlPuntos(1).Text) & _
                     " ,VipPrm_RWpuntos2 = " & CDec(ctrlPuntos(2).Text) & _
                     " ,VipPrm_RWpuntos3 = " & CDec(ctrlPuntos(3).Text) & _
@@ -168,7 +170,7 @@ Public Class frmVip_Parametros
             strDatos = strPrm
             Actualiza_datos()
             ' Read the row back so the form shows the stored values, which are trimmed or NULL
-            ' after PreparaStr.
+            ' after PreparaStr. The PLU vector is stored untrimmed, so each code keeps its slot.
             Leer_Parametros()
             Exhibe_parametros()
 
@@ -183,7 +185,8 @@ Public Class frmVip_Parametros
             Beep()
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString, "Status", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' Shown by tbaPrincipal_ButtonClick, which then skips the log entry.
+            Throw
         Finally
             dapVip.Dispose()
         End Try
@@ -195,7 +198,8 @@ Public Class frmVip_Parametros
             If Len(ctrlPlu(intI).Text) = 0 Then
                 ctrlPlu(intI).Text = "     "
             End If
-            Mid(strVecPlu, (5 * (intI - 1) + 1), 5) = ctrlPlu(intI).Text
+            ' A shorter code is padded, so no character of the old code is left behind.
+            Mid(strVecPlu, (5 * (intI - 1) + 1), 5) = ctrlPlu(intI).Text.PadRight(5)
             ' Blank or non-numeric points become "0" so CDec in the UPDATE does not fail on empty
             ' text.
             If Val(ctrlPuntos(intI).Text) = 0 Then

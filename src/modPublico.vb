@@ -19,4 +19,12 @@ Module modPublico
         Dim claRegSeg As New claseRegistraSeguridad
         claRegSeg.clase_RegistraSeguridad(strTipo, strActividad)
     End Sub
+
+    ''' <summary>
+    ''' Encierra en corchetes los comodines de LIKE (* % [ ]), para que un filtro busque el texto
+    ''' capturado tal cual: "A*b" da "A[*]b".
+    ''' </summary>
+    Public Function Sin_comodines(ByVal strValor As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(strValor, "[*%\[\]]", "[$0]")
+    End Function
 End Module

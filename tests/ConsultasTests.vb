@@ -5,7 +5,8 @@ Public Class ConsultasTests
     End Function
 
     ' Picks the row with the key in the look-up dialog that opens, or closes it without a pick.
-    Private Shared Sub Elige(Of T As Form)(clave As String)
+    ' antes runs just before the pick.
+    Private Shared Sub Elige(Of T As Form)(clave As String, Optional antes As Action = Nothing)
         AlAbrir(Of T)(Sub(frm)
                           If clave Is Nothing Then
                               frm.Close()
@@ -14,6 +15,7 @@ Public Class ConsultasTests
                           Dim grid As DataGrid = Rejilla(frm)
                           Dim vista As DataView = CType(grid.DataSource, DataView)
                           grid.CurrentRowIndex = Enumerable.Range(0, vista.Count).First(Function(i) CStr(vista(i)(0)).Trim = clave)
+                          If antes IsNot Nothing Then antes()
                           DobleClic(grid)
                       End Sub)
     End Sub
@@ -38,6 +40,22 @@ Public Class ConsultasTests
             Consulta(Of frmVip_ConsultaEstados)(frm.cmnConEdo, frm.ctxtClaveEstado, frm.lblEstado, "NLE", "Nuevo León")
             Consulta(Of frmVip_ConsultaLocs)(frm.mnuConLoc, frm.txtLoc, frm.lblLoc, "L02", "Norte")
             Assert.Equal(1, CType(frm.grdCdx.DataSource, DataView).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Si_el_servidor_cae_tras_elegir_un_grupo_se_avisa_y_sigue()
+        CargaMovimientos()
+        Dim cadena As String = modstrcnnBDVIP
+        Using frm As New frmVip_AnualRec
+            frm.Show()
+            Elige(Of frmVip_ConsultaGrupos)("PLA", Sub() modstrcnnBDVIP = NadieEscucha)
+            Try
+                Assert.Equal({""}, Avisos(Sub() frm.cmnConGpo.PerformClick()))
+            Finally
+                modstrcnnBDVIP = cadena
+            End Try
+            Assert.Equal("PLA", frm.ctxtClaveGrupo.Text)
         End Using
     End Sub
 

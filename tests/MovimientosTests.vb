@@ -51,6 +51,22 @@ Public Class MovimientosTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Sin_servidor_los_movimientos_avisan_y_siguen()
+        CargaMovimientos()
+        ' The rows and the date limits each tell why they are missing.
+        Assert.Equal({"", ""}, Avisos(Sub() SinServidor(Sub()
+                                                             Using frm As New frmVip_AnualRec
+                                                                 frm.Show()
+                                                             End Using
+                                                         End Sub)))
+        Using frm As New FrmVip_Detalle
+            frm.Show()
+            Assert.Equal({""}, Avisos(Sub() SinServidor(Sub() frm.txtLoc.Text = "L01")))
+            Assert.Equal("L01", frm.txtLoc.Text)
+        End Using
+    End Sub
+
     ' The month labels, the annual label and the rows, then the members' month columns.
     Private Shared Function Meses(tabla As DataView, ParamArray etiquetas As Label()) As String
         Return tabla.Count & ": " & String.Join(" ", etiquetas.Select(Function(l) l.Text))

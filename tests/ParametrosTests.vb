@@ -24,4 +24,38 @@ Public Class ParametrosTests
         End Using
         Assert.Equal("M", Bitacora(desde).Single()("VipSeguridad_Tipo"))
     End Sub
+
+    <Fact>
+    Public Sub Un_plu_en_blanco_o_mas_corto_queda_en_su_lugar()
+        Ejecuta("UPDATE VipPrm SET VipPrm_RWcargo = '10001', VipPrm_RWabono = '1000210003100041000510006', VipPrm_RWpuntos2 = 200")
+        Using frm As New frmVip_Parametros
+            frm.Show()
+            frm.ctxtRewCargo.Text = ""
+            frm.ctxtRewAbono1.Text = ""
+            frm.ctxtRewAbono2.Text = "7"
+            frm.ctxtRewAbono5.Text = ""
+            Assert.Empty(Avisos(Sub() Pulsa(frm.tbaPrincipal, frm.Grabar)))
+
+            Dim fila As DataRow = Ejecuta("SELECT * FROM VipPrm WHERE VipPrm_Clave = '0001'").Rows(0)
+            Assert.Equal("     7    1000410005     ", fila("VipPrm_RWabono"))
+            Assert.Equal({"", "", "7", "10004", "200"}, {frm.ctxtRewCargo.Text, frm.ctxtRewAbono1.Text.Trim, frm.ctxtRewAbono2.Text.Trim, frm.ctxtRewAbono3.Text, frm.ctxtPuntos2.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Un_error_al_grabar_se_avisa_una_vez_y_no_se_registra()
+        Ejecuta("UPDATE VipPrm SET VipPrm_Iva = 16, VipPrm_RWcargo = '10001', VipPrm_RWabono = '1000210003100041000510006'")
+        Dim desde As Integer = Marca()
+        Dim iva As Decimal = modIva
+        Using frm As New frmVip_Parametros
+            frm.Show()
+            frm.ctxtIva.Text = ""
+            Assert.Equal({"Status"}, Avisos(Sub() Pulsa(frm.tbaPrincipal, frm.Grabar)))
+            frm.ctxtIva.Text = "15"
+            Assert.Equal({"Status"}, Avisos(Sub() SinServidor(Sub() Pulsa(frm.tbaPrincipal, frm.Grabar))))
+        End Using
+        Assert.Equal(iva, modIva)
+        Assert.Empty(Bitacora(desde))
+        Assert.Equal(16D, CDec(Ejecuta("SELECT VipPrm_Iva FROM VipPrm").Rows(0)(0)))
+    End Sub
 End Class

@@ -100,4 +100,41 @@ Public Module Ayuda
     Public Sub Contesta(respuesta As DialogResult)
         AlAbrir(Of Form)(Sub(f) f.DialogResult = respuesta, "MessageBoxForm")
     End Sub
+
+    ' Runs accion, answering OK to each message box that opens meanwhile, and gives their titles.
+    Public Function Avisos(accion As Action) As List(Of String)
+        Dim titulos As New List(Of String)
+        Dim reloj As New Timer With {.Interval = 50}
+        AddHandler reloj.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(m) m.Visible And m.GetType().Name = "MessageBoxForm" And m.DialogResult = DialogResult.None).ToArray()
+                                       titulos.Add(f.Text)
+                                       f.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Dispose()
+        End Try
+        Return titulos
+    End Function
+
+    ' A connection to a port where no server listens.
+    Public Const NadieEscucha As String = "Data Source=127.0.0.1,1;Initial Catalog=BDVIP;User ID=privilia;Password=privilia;Encrypt=False;Connect Timeout=3"
+
+    ' Runs accion with the program pointed at NadieEscucha.
+    Public Sub SinServidor(accion As Action)
+        Dim cadena As String = modPublico.modstrcnnBDVIP
+        modPublico.modstrcnnBDVIP = NadieEscucha
+        Try
+            accion()
+        Finally
+            modPublico.modstrcnnBDVIP = cadena
+        End Try
+    End Sub
+
+    Public Sub Tecla(control As Control, tecla As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyEventArgs(tecla)})
+    End Sub
 End Module
