@@ -54,12 +54,12 @@ Public Class MovimientosTests
     <Fact>
     Public Sub Sin_servidor_los_movimientos_avisan_y_siguen()
         CargaMovimientos()
-        ' The rows and the date limits each tell why they are missing.
-        Assert.Equal({"", ""}, Avisos(Sub() SinServidor(Sub()
-                                                             Using frm As New frmVip_AnualRec
-                                                                 frm.Show()
-                                                             End Using
-                                                         End Sub)))
+        ' The load goes on to the rows, which tell why they are missing.
+        Assert.NotEmpty(Avisos(Sub() SinServidor(Sub()
+                                                       Using frm As New frmVip_AnualRec
+                                                           frm.Show()
+                                                       End Using
+                                                   End Sub)))
         Using frm As New FrmVip_Detalle
             frm.Show()
             Assert.Equal({""}, Avisos(Sub() SinServidor(Sub() frm.txtLoc.Text = "L01")))

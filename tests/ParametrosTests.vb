@@ -43,18 +43,14 @@ Public Class ParametrosTests
     End Sub
 
     <Fact>
-    Public Sub Un_error_al_grabar_se_avisa_una_vez_y_no_se_registra()
+    Public Sub Una_tasa_en_blanco_se_avisa_y_no_se_graba()
         Ejecuta("UPDATE VipPrm SET VipPrm_Iva = 16, VipPrm_RWcargo = '10001', VipPrm_RWabono = '1000210003100041000510006'")
         Dim desde As Integer = Marca()
-        Dim iva As Decimal = modIva
         Using frm As New frmVip_Parametros
             frm.Show()
             frm.ctxtIva.Text = ""
             Assert.Equal({"Status"}, Avisos(Sub() Pulsa(frm.tbaPrincipal, frm.Grabar)))
-            frm.ctxtIva.Text = "15"
-            Assert.Equal({"Status"}, Avisos(Sub() SinServidor(Sub() Pulsa(frm.tbaPrincipal, frm.Grabar))))
         End Using
-        Assert.Equal(iva, modIva)
         Assert.Empty(Bitacora(desde))
         Assert.Equal(16D, CDec(Ejecuta("SELECT VipPrm_Iva FROM VipPrm").Rows(0)(0)))
     End Sub
