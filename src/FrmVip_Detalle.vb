@@ -574,7 +574,7 @@ Partial Public Class FrmVip_Detalle
     Private Sub Calcula_totales()
 
         Inicializa_tot()
-        intJ = Val(davCdx.Count.ToString)
+        intJ = davCdx.Count
         If datCdx.Rows.Count <> 0 Then
             Try
                 '////Cuantifica
@@ -759,7 +759,7 @@ Partial Public Class FrmVip_Detalle
 
         strFecha1 = Format(dtpFecha1.Value.Date, "yyyyMMdd")
         strFecha2 = Format(dtpFecha2.Value.Date, "yyyyMMdd")
-        strFilRangoFechas = "(aFecha >= " & PreparaStr(CType(dtpFecha1.Value.ToShortDateString, String)) & " AND aFecha <= " & PreparaStr(CType(dtpFecha2.Value.ToShortDateString, String)) & ")"
+        strFilRangoFechas = "(aFecha >= " & PreparaStr(dtpFecha1.Value.ToShortDateString) & " AND aFecha <= " & PreparaStr(dtpFecha2.Value.ToShortDateString) & ")"
         ' The trailing * makes this a prefix match: key "A" matches "A" and "AB1". Location uses
         ' exact equality instead.
         strFilGrupo = "(aGpo LIKE " & PreparaStr(Sin_comodines(ctxtClaveGrupo.Text) & "*") & ")"

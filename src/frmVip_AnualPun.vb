@@ -556,7 +556,7 @@ Public Class frmVip_AnualPun
     ''' </summary>
     Private Sub Calcula_totales()
         Inicializa_tot()
-        intJ = Val(davCdx.Count.ToString)
+        intJ = davCdx.Count
 
         If datCdx.Rows.Count <> 0 Then
             Try

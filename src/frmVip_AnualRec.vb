@@ -515,7 +515,7 @@ Public Class frmVip_AnualRec
 
         ' Each total below uses the same strFiltro as the grid's RowFilter, so the totals match
         ' the visible rows.
-        intJ = Val(davCdx.Count.ToString())
+        intJ = davCdx.Count
 
         If datCdx.Rows.Count <> 0 Then
             ' Each column has its own Try. When SUM finds no matching rows it returns DBNull, the

@@ -166,7 +166,7 @@ Public Class frmVip_Parametros
                     " ,VipPrm_RWpuntos4 = " & CDec(ctrlPuntos(4).Text) & _
                     " ,VipPrm_RWpuntos5 = " & CDec(ctrlPuntos(5).Text) & _
                       " WHERE VipPrm_Clave = " & PreparaStr(strClave)
-            dapVip.UpdateCommand() = New SqlCommand(strPrm, cnnBDVip)
+            dapVip.UpdateCommand = New SqlCommand(strPrm, cnnBDVip)
             strDatos = strPrm
             Actualiza_datos()
             ' Read the row back so the form shows the stored values, which are trimmed or NULL
