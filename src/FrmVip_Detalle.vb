@@ -445,7 +445,6 @@ Partial Public Class FrmVip_Detalle
             dapCdx.Fill(dasCdx, "tblGrid")
             datCdx = dasCdx.Tables("tblGrid")
             If Not dasCdx Is Nothing Then
-                davCdx = New DataView
                 ' DefaultView is a view over the same table that Calcula_totales queries.
                 ' RowFilter on davCdx and Compute on datCdx with the same strFiltro therefore
                 ' count the same rows.

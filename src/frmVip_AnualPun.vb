@@ -400,7 +400,6 @@ Public Class frmVip_AnualPun
             If Not dasCdx Is Nothing Then
 
                 'Crea vista
-                davCdx = New DataView
                 ' davCdx is the table's DefaultView, so its RowFilter and the Compute calls on
                 ' datCdx act on the same rows. The grid's column styles match on the table name
                 ' "tblGrid" used in Fill, so that name must not change.

@@ -385,8 +385,6 @@ Public Class frmVip_AnualRec
 
             If Not (dasCdx Is Nothing) Then
 
-                davCdx = New DataView
-
                 ' The grid binds to the table's DefaultView. Row filters set on davCdx therefore
                 ' act on that shared view.
                 davCdx = dasCdx.Tables("tblGrid").DefaultView

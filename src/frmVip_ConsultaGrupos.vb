@@ -129,7 +129,6 @@ Public Class frmVip_ConsultaGrupos
             datGrupo = dasGrupo.Tables("grdGrupo")
 
             If Not dasGrupo Is Nothing Then
-                davGrupo = New DataView
                 davGrupo = dasGrupo.Tables("grdGrupo").DefaultView
                 ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
                 davGrupo.AllowNew = False

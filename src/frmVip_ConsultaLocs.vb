@@ -128,7 +128,6 @@ Partial Public Class frmVip_ConsultaLocs
             If Not dasLoc Is Nothing Then
 
                 'Crea la vista e identifica tabla
-                davLoc = New DataView
                 davLoc = dasLoc.Tables("grdLoc").DefaultView
                 ' The grid adds no rows; on focus, Mono's grid would edit the new row of an empty view.
                 davLoc.AllowNew = False
