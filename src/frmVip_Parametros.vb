@@ -85,7 +85,7 @@ Public Class frmVip_Parametros
                         ' to its five slots, so each slot can be written again.
                         strPlu(0) = darVip(6).ToString
                         strVecPlu = darVip(7).ToString.PadRight(5 * intMax)
-                        For intI = 1 To 5
+                        For intI = 1 To intMax
                             ' Slot i covers characters 5*(i-1)+1 to 5*i; for example, slot 3 is
                             ' characters 11 to 15.
                             strPlu(intI) = Mid(strVecPlu, 5 * (intI - 1) + 1, 5)
