@@ -12,8 +12,8 @@ Public Class claseCalcularEdad
 
         If mintDias < 0 Then
             ' Day 0 of the next month gives the start month's last day, e.g. 31 for January.
-            Dim mintDiasFebr As Integer = Microsoft.VisualBasic.DateAndTime.Day(DateSerial(Year(mdatFecIni), Month(mdatFecIni) + 1, 0))
-            mintDias = (mintDiasFebr - Microsoft.VisualBasic.DateAndTime.Day(mdatFecIni)) + Microsoft.VisualBasic.DateAndTime.Day(mdatFecFin)
+            Dim mintDiasMes As Integer = Microsoft.VisualBasic.DateAndTime.Day(DateSerial(Year(mdatFecIni), Month(mdatFecIni) + 1, 0))
+            mintDias = (mintDiasMes - Microsoft.VisualBasic.DateAndTime.Day(mdatFecIni)) + Microsoft.VisualBasic.DateAndTime.Day(mdatFecFin)
             mintMeses = mintMeses - 1
         End If
 

@@ -1,5 +1,5 @@
 Public Class frmVip_AltaCiudades
-#Region " Inherits "
+#Region " Declaraciones "
     Private claExhibeLogo As New claseExhibeLogo
     Private cnnBDVIP As New SqlClient.SqlConnection
     Private cnnBDVIPestado As New SqlClient.SqlConnection
@@ -22,7 +22,7 @@ Public Class frmVip_AltaCiudades
 
 #End Region
 
-#Region " Inherits "
+#Region " Declaraciones generales "
     Private bolExisteCiudad As Boolean
     Private bolExisteEstado As Boolean
     Private intMensaje As Integer
@@ -148,7 +148,7 @@ Public Class frmVip_AltaCiudades
         End If
     End Sub
 
-    Private Sub cstrNombreCiudad_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cstrCiudad.KeyUp
+    Private Sub cstrCiudad_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cstrCiudad.KeyUp
         ' Up or Escape in the name field discards the capture and returns to key entry without
         ' saving.
         If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Escape Then

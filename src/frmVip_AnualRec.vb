@@ -41,14 +41,14 @@ Public Class frmVip_AnualRec
     Dim datFecha2 As Date
     Dim strFiltro As String
     Dim intI, intJ As Integer
-    ''' <summary>
-    ''' Index 0 of decTot and ctrStrTot is never used. Slots 1 to 12 hold January to December, 13
-    ''' holds the annual column and 14 holds the record count, so intMax must stay 14.
-    ''' </summary>
     Dim intRenglon As Integer = -1
     Dim intCol As Integer = -1
     Dim intColAnt As Integer = -1
     Dim strColSort As String
+    ''' <summary>
+    ''' Index 0 of decTot and ctrStrTot is never used. Slots 1 to 12 hold January to December, 13
+    ''' holds the annual column and 14 holds the record count, so intMax must stay 14.
+    ''' </summary>
     Dim decTot(14) As Decimal
     Dim intMax As Integer = 14
     Dim ctrStrTot(14) As String
