@@ -104,7 +104,6 @@ Public Class frmVip_AltaEstados
             cmdEstados.Parameters.AddWithValue("@Clave", txtClaveEstado.Text.Trim)
             cmdEstados.Parameters.AddWithValue("@Estado", cstrEstado.Text.Trim)
             cmdEstados.ExecuteNonQuery()
-            cnnBDVIP.Close()
             strActividad = strActividad & txtClaveEstado.Text & ", " & cstrEstado.Text
             Registra_seguridad()
             Beep()
