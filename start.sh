@@ -12,5 +12,5 @@ dotnet stubs/SqlServer/bin/Release/net10.0/SqlServer.dll "$puerto" data/BDVIP.db
 servidor=$!
 trap 'kill $servidor' EXIT
 until (exec 3<>"/dev/tcp/127.0.0.1/$puerto") 2>/dev/null; do sleep 0.2; done
-pgrep -x cupsd >/dev/null || { [ -x /usr/sbin/cupsd ] && /usr/sbin/cupsd; } || true
+[[ $(LC_ALL=C lpstat -r 2>/dev/null) == 'scheduler is running' ]] || { [ -x /usr/sbin/cupsd ] && /usr/sbin/cupsd; } || true
 mono src/bin/Debug/net48/PriviLia.exe

@@ -14,8 +14,10 @@ if [ -n "$faltan" ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq --no-install-recommends $faltan >/dev/null
 fi
-pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
-for i in $(seq 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.2; done
+# lpstat -r answers 0 either way, and pgrep also finds a cupsd that died but was not reaped.
+cups_en_marcha() { [[ $(LC_ALL=C lpstat -r 2>/dev/null) == 'scheduler is running' ]]; }
+cups_en_marcha || /usr/sbin/cupsd
+for i in $(seq 50); do cups_en_marcha && break; sleep 0.2; done
 lpstat -p PDF >/dev/null 2>&1 || lpadmin -p PDF -E -v cups-pdf:/ -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null
 lpstat -d 2>/dev/null | grep -q ':' || lpadmin -d PDF
 
